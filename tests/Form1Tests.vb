@@ -79,4 +79,12 @@ Public Class Form1Tests
         Assert.Equal("Questo driver non puo essere sospeso!!!", errore.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(errore))
         Assert.Equal("Running", Stato(0))
     End Sub
+
+    <Fact>
+    Public Sub InfoSuOpensTheAboutBox()
+        form.Show()
+        Dim about As Form = ChiudiDialogo(Sub() Voce("lblInfo").PerformClick())
+        Assert.IsType(Of AboutBox1)(about)
+        Assert.Equal("Drivers Info", about.Controls("lblNomeProdotto").Text)
+    End Sub
 End Class
