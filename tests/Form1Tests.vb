@@ -1,5 +1,3 @@
-Imports DriversInfo
-
 Public Class Form1Tests
     Implements IDisposable
 
