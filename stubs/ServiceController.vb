@@ -54,7 +54,8 @@ Namespace Global.System.ServiceProcess
         ' Writes the new status into this device's line, as the manager would once the control is done.
         Private Sub Control(ByVal accepted As Boolean, ByVal newStatus As ServiceControllerStatus)
             If Not accepted Then Throw New InvalidOperationException("The device " + ServiceName + " does not accept this control.")
-            Dim lines As String() = IO.File.ReadAllLines(DevicesFile())
+            Dim path As String = DevicesFile()
+            Dim lines As String() = IO.File.ReadAllLines(path)
             For i As Integer = 0 To lines.Length - 1
                 Dim fields As String() = lines(i).Split(";"c)
                 If fields(0) = ServiceName Then
@@ -62,7 +63,7 @@ Namespace Global.System.ServiceProcess
                     lines(i) = String.Join(";", fields)
                 End If
             Next
-            IO.File.WriteAllLines(DevicesFile(), lines)
+            IO.File.WriteAllLines(path, lines)
         End Sub
 
         Public Sub Start()
