@@ -1,15 +1,15 @@
 Imports System.ServiceProcess
 Public Class Form1
-    Dim listView As ListViewItem
+    Dim elementoLista As ListViewItem
     Dim collezione As Microsoft.VisualBasic.Collection
     Dim numeroDrivers As Integer
-    Dim processServ As ServiceController
+    Dim driverSelezionato As ServiceController
 
     Private Sub AvviaDriver()
         Try
-            processServ = collezione(listaDrivers.SelectedItems(0).SubItems(6).Text)
+            driverSelezionato = collezione(listaDrivers.SelectedItems(0).SubItems(6).Text)
             ' Start returns without waiting, so the reloaded list may still show a pending status.
-            processServ.Start()
+            driverSelezionato.Start()
             CaricaDrivers()
         Catch ex As Exception
             progressBar.Value = progressBar.Maximum
@@ -20,8 +20,8 @@ Public Class Form1
 
     Private Sub InterrompiDriver()
         Try
-            processServ = collezione(listaDrivers.SelectedItems(0).SubItems(6).Text)
-            processServ.Stop()
+            driverSelezionato = collezione(listaDrivers.SelectedItems(0).SubItems(6).Text)
+            driverSelezionato.Stop()
             CaricaDrivers()
         Catch ex As Exception
             progressBar.Value = progressBar.Maximum
@@ -33,8 +33,8 @@ Public Class Form1
 
     Private Sub SospendiDriver()
         Try
-            processServ = collezione(listaDrivers.SelectedItems(0).SubItems(6).Text)
-            processServ.Pause()
+            driverSelezionato = collezione(listaDrivers.SelectedItems(0).SubItems(6).Text)
+            driverSelezionato.Pause()
             CaricaDrivers()
         Catch ex As Exception
             progressBar.Value = progressBar.Maximum
@@ -45,8 +45,8 @@ Public Class Form1
 
     Private Sub RiavviaDriver()
         Try
-            processServ = collezione(listaDrivers.SelectedItems(0).SubItems(6).Text)
-            processServ.Continue()
+            driverSelezionato = collezione(listaDrivers.SelectedItems(0).SubItems(6).Text)
+            driverSelezionato.Continue()
             CaricaDrivers()
         Catch ex As Exception
             progressBar.Value = progressBar.Maximum
@@ -56,13 +56,13 @@ Public Class Form1
     End Sub
 
     Public Sub CaricaDrivers()
-        Dim dr As Integer
-        Dim pr As ServiceController() = ServiceController.GetDevices()
+        Dim indice As Integer
+        Dim drivers As ServiceController() = ServiceController.GetDevices()
         ' A fresh collection on every load is needed because keys restart at "1" and a duplicate
         ' key would make Add throw.
         collezione = New Microsoft.VisualBasic.Collection()
         ' Value is reset before Maximum changes, so each load counts up from zero to exactly
-        ' pr.Length.
+        ' drivers.Length.
         progressBar.Value = 0
         lblStato.Text = "Ricerca drivers in corso..."
         ' Columns are rebuilt on every call, so they are cleared first to avoid duplicate headers.
@@ -79,25 +79,25 @@ Public Class Form1
         listaDrivers.Columns.Add("Può esere riavviato ", 100, HorizontalAlignment.Left)
 
 
-        progressBar.Maximum = pr.Length
-        Dim dp As ServiceController
-        For dr = 0 To pr.Length - 1 Step +1
+        progressBar.Maximum = drivers.Length
+        Dim driver As ServiceController
+        For indice = 0 To drivers.Length - 1 Step +1
             progressBar.Value += 1
             numeroDrivers += 1
-            dp = pr(dr)
+            driver = drivers(indice)
             ' The key is the 1-based position as a string. The first device gets key "1".
-            collezione.Add(dp, dr + 1)
-            listView = listaDrivers.Items.Add(dp.DisplayName, 26)
-            listView.SubItems.Add(dp.ServiceName)
-            listView.SubItems.Add(dp.Status.ToString())
+            collezione.Add(driver, indice + 1)
+            elementoLista = listaDrivers.Items.Add(driver.DisplayName, 26)
+            elementoLista.SubItems.Add(driver.ServiceName)
+            elementoLista.SubItems.Add(driver.Status.ToString())
             ' ServiceType is an enum converted implicitly, so this shows its numeric value rather
             ' than a name.
-            listView.SubItems.Add(dp.ServiceType)
-            listView.SubItems.Add(dp.CanStop.ToString)
-            listView.SubItems.Add(dp.CanPauseAndContinue.ToString)
+            elementoLista.SubItems.Add(driver.ServiceType)
+            elementoLista.SubItems.Add(driver.CanStop.ToString)
+            elementoLista.SubItems.Add(driver.CanPauseAndContinue.ToString)
             ' This seventh subitem has no column header, so it stays hidden but carries the lookup
             ' key.
-            listView.SubItems.Add(dr + 1)
+            elementoLista.SubItems.Add(indice + 1)
         Next
         
         progressBar.Value = progressBar.Maximum
