@@ -25,7 +25,6 @@ Public Class Form1
             CaricaDrivers()
         Catch ex As Exception
             progressBar.Value = progressBar.Maximum
-            progressBar.Value = progressBar.Maximum
             MessageBox.Show("Questo driver non puo essere interrotto!!!", "Errore", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
         progressBar.Value = progressBar.Maximum
@@ -81,7 +80,7 @@ Public Class Form1
 
         progressBar.Maximum = drivers.Length
         Dim driver As ServiceController
-        For indice = 0 To drivers.Length - 1 Step +1
+        For indice = 0 To drivers.Length - 1
             progressBar.Value += 1
             numeroDrivers += 1
             driver = drivers(indice)
