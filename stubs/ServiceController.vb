@@ -17,8 +17,8 @@ Namespace Global.System.ServiceProcess
     End Enum
 
     Public Class ServiceController
-        Public Property ServiceName As String
-        Public Property DisplayName As String
+        Public ReadOnly Property ServiceName As String
+        Public ReadOnly Property DisplayName As String
         Public ReadOnly Property ServiceType As ServiceType
         Public ReadOnly Property Status As ServiceControllerStatus
         Public ReadOnly Property CanStop As Boolean
@@ -28,8 +28,8 @@ Namespace Global.System.ServiceProcess
         End Sub
 
         Private Sub New(ByVal fields As String())
-            ServiceName = fields(0)
-            DisplayName = fields(1)
+            _ServiceName = fields(0)
+            _DisplayName = fields(1)
             _ServiceType = [Enum].Parse(GetType(ServiceType), fields(2))
             _Status = [Enum].Parse(GetType(ServiceControllerStatus), fields(3))
             _CanStop = Boolean.Parse(fields(4))
